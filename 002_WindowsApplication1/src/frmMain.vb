@@ -118,13 +118,13 @@ Public Class frmMain
 
             ' Any _Type other than these three stops at Case Else, so GO does nothing until a data
             ' type has been chosen.
-            Case DataType._CSV, DataType._Excel
+            Case DataType.Excel, DataType.Excel7
                 If txtInputFile.Text = "" Or txtInputSheet.Text = "" Then
                     MessageBox.Show("Please Select DataSheet", "InputError", _
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
-            Case DataType._Motion
+            Case DataType.CSV
                 If txtInputFile.Text = "" Then
                     MessageBox.Show("Please Select DataFile", "InputError", _
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -172,7 +172,7 @@ Public Class frmMain
 
             Select Case _Type
 
-                Case DataType._CSV
+                Case DataType.Excel
 
                     '-----------------------------------
 
@@ -241,7 +241,7 @@ Public Class frmMain
 
                     '-----------------------------------
 
-                Case DataType._Excel
+                Case DataType.Excel7
 
                     Dim sr As StreamWriter
 
@@ -267,7 +267,7 @@ Public Class frmMain
                         sr = New StreamWriter(strInputDirectry & "\" & InputFileName & ".csv", False, System.Text.Encoding.Default)
 
                         ' GetMaxData's X is the last column and Y the last row, used inclusively
-                        ' as in the _CSV branch.
+                        ' as in the Excel branch.
                         For intY As Integer = 0 To maxPoint.Y
                             For intX As Integer = 0 To maxPoint.X
                                 If intX = 0 Then
@@ -291,9 +291,8 @@ Public Class frmMain
                         xls.CloseBook(True)
                     End Try
 
-                ' Motion data is not converted here; the copy step below expects its CSV to exist
-                ' already.
-                Case DataType._Motion
+                ' A CSV is not converted here; the copy step below takes the input file as it is.
+                Case DataType.CSV
 
             End Select
 
@@ -305,9 +304,8 @@ Public Class frmMain
 
             Try
                 ' The batch file always reads the fixed name input_data.csv, so the converted CSV
-                ' is copied in under that name, replacing any earlier one. For _Motion nothing is
-                ' converted, so this only succeeds if a .csv with the input's base name already
-                ' sits beside the input file.
+                ' is copied in under that name, replacing any earlier one. For a CSV nothing is
+                ' converted, so the input file itself is copied.
                 File.Copy(strInputDirectry & "\" & InputFileName & ".csv", strCurrentDirectry & "\" & "input_data.csv", True)
             Catch ex As Exception
                 MessageBox.Show("Failed to copy of the input file", "CopyError", _
