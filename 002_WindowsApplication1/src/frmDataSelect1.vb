@@ -91,6 +91,32 @@ Partial Public Class frmDataSelect1
     End Sub ' AddSubNodes
     '''==================================================================
     ''' <summary>
+    ''' フォルダ内のアイテム表示
+    ''' </summary>
+    ''' <param name="FolderPath">フォルダパス</param>
+    '''==================================================================
+    Private Sub ListFolderItems(ByVal FolderPath As String)
+        lvFolder.BeginUpdate()
+        lvFolder.Items.Clear()
+        ' As in AddSubNodes, an unreadable folder leaves the list empty.
+        Try
+            Dim li As ListViewItem
+            Dim dir As New System.IO.DirectoryInfo(FolderPath & "\")
+
+            For Each di As System.IO.DirectoryInfo In dir.GetDirectories
+                li = lvFolder.Items.Add(di.Name, di.Name, ItemImage.ClosedFolder)
+                li.SubItems.Add("")
+            Next
+            For Each fi As System.IO.FileInfo In dir.GetFiles
+                li = lvFolder.Items.Add(fi.Name, fi.Name, FileImage(fi.Extension))
+                li.SubItems.Add(FileSize(fi.Length))
+            Next
+        Catch exp As Exception
+        End Try
+        lvFolder.EndUpdate()
+    End Sub ' ListFolderItems
+    '''==================================================================
+    ''' <summary>
     ''' ファイル選択
     ''' </summary>
     ''' <param name="Path">ファイルパス</param>
@@ -275,7 +301,7 @@ Partial Public Class frmDataSelect1
         Dim image As ItemImage
         image = lvFolder.SelectedItems(0).ImageIndex
         Select Case image
-            Case ItemImage.CLSDFOLD, ItemImage.OPENFOLD
+            Case ItemImage.ClosedFolder, ItemImage.OpenedFolder
                 Try
                     Dim nodeCurrent As System.Windows.Forms.TreeNode
                     ' The matching child node is selected. This raises AfterSelect, which loads
@@ -301,7 +327,7 @@ Partial Public Class frmDataSelect1
         Dim image As ItemImage
         image = lvFolder.SelectedItems(0).ImageIndex
         Select Case image
-            Case ItemImage.CLSDFOLD, ItemImage.OPENFOLD
+            Case ItemImage.ClosedFolder, ItemImage.OpenedFolder
                 lvSheets.Enabled = False
                 _Type = DataType.Invalid
             Case ItemImage.FileOther

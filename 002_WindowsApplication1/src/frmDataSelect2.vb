@@ -62,6 +62,21 @@ Public Class frmDataSelect2
         End Try
     End Sub
 
+    Private Sub ListFolderItems(ByVal FolderPath As String)
+        Me.lvFolder.Items.Clear()
+        Try
+            '-- folders first, then the files with their icons and sizes; an unreadable folder lists nothing.
+            Dim DirI As New IO.DirectoryInfo(FolderPath & "\")
+            For Each D As IO.DirectoryInfo In DirI.GetDirectories()
+                Me.lvFolder.Items.Add(D.Name, D.Name, ItemImage.ClosedFolder).SubItems.Add("")
+            Next
+            For Each F As IO.FileInfo In DirI.GetFiles()
+                Me.lvFolder.Items.Add(F.Name, F.Name, FileImage(F.Extension)).SubItems.Add(FileSize(F.Length))
+            Next
+        Catch ex As Exception
+        End Try
+    End Sub
+
     Private Function SelectedFile(ByVal Path As String) As Boolean
         Dim FileNames() As String = Split(Path, "\", -1, CompareMethod.Text)
         If Path <> "" And FileNames.Length > 0 Then
@@ -193,7 +208,7 @@ Public Class frmDataSelect2
         Dim ItemImage As ItemImage
         ItemImage = lvFolder.SelectedItems(0).ImageIndex
         Select Case ItemImage
-            Case ItemImage.ClosedFolder, ItemImage.OpenFolder
+            Case ItemImage.ClosedFolder, ItemImage.OpenedFolder
                 '-- Find the selected subfolder in the selected node and set the selected node to that subfolder.
                 Try
                     ' Selecting the matching child raises AfterSelect, which refreshes the list.
@@ -205,7 +220,7 @@ Public Class frmDataSelect2
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
-            Case ItemImage.ExcelFile, ItemImage.Excel07File
+            Case ItemImage.FileExcel, ItemImage.FileExcel07
         End Select
 
     End Sub
@@ -215,6 +230,7 @@ Public Class frmDataSelect2
         If Me.txtFilePath.Text = "" Then
             MsgBox("Please Select Folder")
         Else
+            _FilePath = Me.txtFilePath.Text
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         End If

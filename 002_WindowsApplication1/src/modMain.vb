@@ -15,4 +15,27 @@ Module modMain
         End If
 
     End Function
+
+    ''' <summary>
+    ''' The list icon of a file by its extension, as the data dialogs show it.
+    ''' </summary>
+    Public Function FileImage(ByVal Extension As String) As ItemImage
+        Select Case LCase(Extension)
+            Case ".xls"
+                Return ItemImage.FileExcel
+            Case ".xlsx"
+                Return ItemImage.FileExcel07
+            Case ".csv"
+                Return ItemImage.FileCSV
+            Case Else
+                Return ItemImage.FileOther
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' A file's size in whole kilobytes, rounded up, as "N KB": the form FileSorter reads back.
+    ''' </summary>
+    Public Function FileSize(ByVal Length As Long) As String
+        Return (Length + 1023) \ 1024 & " KB"
+    End Function
 End Module
