@@ -1,0 +1,3 @@
+Public Class frmHelp1
+
+End Class

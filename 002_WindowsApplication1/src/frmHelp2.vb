@@ -1,0 +1,3 @@
+Public Class frmHelp2
+
+End Class
