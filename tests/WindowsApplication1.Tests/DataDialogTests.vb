@@ -97,7 +97,7 @@ Public Class DataDialogTests
     End Sub
 
     <Fact>
-    Public Sub TheFolderDialogGivesTheChosenFolderAndAsksForOneWhenEmpty()
+    Public Sub TheFolderDialogListsAFolderGivesTheChosenOneAndAsksForOneWhenEmpty()
         Dim Folder As New frmDataSelect2
         Answering(Sub(Dialog)
                       CType(Dialog, frmDataSelect2).txtFilePath.Text = "/data/out/"
@@ -107,6 +107,13 @@ Public Class DataDialogTests
 
         Dim Empty As New frmDataSelect2
         Empty.Show()
+        Dim Sampled As String = Sample()
+        Empty.tvFolders.Nodes.Add(Sampled)
+        Empty.tvFolders.SelectedNode = Empty.tvFolders.Nodes(0)
+        Assert.Equal(Sampled & "\", Empty.txtFilePath.Text)
+        Assert.Equal({"sub|ClosedFolder|", "a.csv|FileCSV|1 KB", "c.CSV|FileCSV|20 KB", "book.xlsx|FileExcel07|6 KB"},
+                     {"sub", "a.csv", "c.CSV", "book.xlsx"}.Select(Function(Name) Empty.lvFolder.Items(Name)).
+                     Select(Function(Item) Item.Text & "|" & CType(Item.ImageIndex, ItemImage).ToString() & "|" & Item.SubItems(1).Text))
         Empty.txtFilePath.Text = ""
         Assert.Equal(1, Messages(Sub() Run(Empty, "btnOK_Click", Empty.btnOK, EventArgs.Empty)).Count)
         Assert.True(Empty.Visible)
