@@ -1,6 +1,6 @@
 Public Class DataDialogTests
 
-    ''' <summary>A folder with a subfolder and a file of each kind, of 0, 10, 3000 and 20000 bytes.</summary>
+    ''' <summary>A folder with a subfolder, the two test books and files of 10, 3000, 20000 and 0 bytes.</summary>
     Private Function Sample() As String
         Dim Folder As String = NewFolder()
         Directory.CreateDirectory(Path.Combine(Folder, "sub"))
