@@ -64,7 +64,7 @@ Namespace ExcelCreator
 
         Public Function Pos(ByVal X As Integer, ByVal Y As Integer) As Cell
             Dim Rows As List(Of Object()) = _Sheets(SheetNo).Value
-            If Y < Rows.Count AndAlso X < Rows(Y).Length AndAlso Not IsEmpty(Rows(Y)(X)) Then
+            If Y < Rows.Count AndAlso X < Rows(Y).Length Then
                 Return New Cell(Convert.ToString(Rows(Y)(X)))
             End If
             Return New Cell("")
@@ -76,7 +76,8 @@ Namespace ExcelCreator
         End Sub
 
         Private Shared Function IsEmpty(ByVal Value As Object) As Boolean
-            Return Value Is Nothing OrElse Value Is DBNull.Value OrElse Convert.ToString(Value) = ""
+            ' Convert.ToString gives "" for Nothing and DBNull too.
+            Return Convert.ToString(Value) = ""
         End Function
     End Class
 
