@@ -13,6 +13,7 @@ Partial Public Class frmDataSelect1
             Return _SheetName
         End Get
     End Property
+    Private _Type As DataType
 
     Public ReadOnly Property Type() As DataType
         Get
