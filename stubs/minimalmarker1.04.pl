@@ -30,7 +30,7 @@ my ($label, @markers) = @{shift @rows};
 my @items = map { $_->[0] } @rows;
 
 # Items still alike fall into groups; a marker separates the pairs of a group whose values differ.
-my @groups = ([0 .. $#rows]);
+my @groups = grep { @$_ > 1 } ([0 .. $#rows]);
 my (@chosen, %used);
 while (1) {
     my ($best, $bestCount) = (undef, 0);
