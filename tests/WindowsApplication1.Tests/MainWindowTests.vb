@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.Reflection
 
 Public Class MainWindowTests
@@ -31,43 +30,54 @@ Public Class MainWindowTests
                   Sub() Run(Main, "btnSelect1_Click", Main, EventArgs.Empty))
         Assert.Equal("/data/book.xlsx", Main.txtInputFile.Text)
         Assert.Equal("Data", Main.txtInputSheet.Text)
+        Assert.Equal(DataType.Excel7, _Type)
     End Sub
 
-    ''' <summary>GO as a user runs it; the batch itself can't run here, so the run ends at its start.</summary>
-    Private Function Go(ByVal Input As String, ByVal Sheet As String) As String()
+    ''' <summary>GO as a user runs it, with -t and -w3: the one message shown, then the output file's lines.</summary>
+    Private Function Go(ByVal Input As String, ByVal Sheet As String, Optional ByVal Shown As String = "ConfirmationMessage: Create a file") As String()
         Dim Main As New frmMain
         ChooseInput(Main, Input, Sheet)
         Main.txtOutputFile.Text = Path.Combine(NewFolder(), "result.txt")
         Main.chk_t.Checked = True
         Main.chk_w.Checked = True
         Main.txt_w.Text = "3"
-        Dim Failure As Exception = Nothing
-        Assert.Empty(Messages(Sub() Failure = Record.Exception(Sub() Run(Main, "btnGo_Click", Main, EventArgs.Empty))))
-        Assert.IsType(Of Win32Exception)(Failure.InnerException)
+        Assert.Equal({Shown}, Messages(Sub() Run(Main, "btnGo_Click", Main, EventArgs.Empty)))
 
         Dim ExeFolder As String = Path.GetDirectoryName(GetType(frmMain).Assembly.Location)
         Assert.Equal(File.ReadAllLines(Path.ChangeExtension(Input, ".csv")), File.ReadAllLines(Path.Combine(ExeFolder, "input_data.csv")))
         Assert.Equal({Left(ExeFolder, 2), "cd " & ExeFolder, "del output_data.txt",
                       "perl minimalmarker1.04.pl -iinput_data.csv -ooutput_data.txt -t -w3"},
                      File.ReadAllLines(Path.Combine(ExeFolder, "Peal.bat")))
-        Return File.ReadAllLines(Path.ChangeExtension(Input, ".csv"))
+        Return If(File.Exists(Main.txtOutputFile.Text), File.ReadAllLines(Main.txtOutputFile.Text), Nothing)
     End Function
 
     <Fact>
-    Public Sub GoTurnsTheChosenSheetOfAnXlsIntoTheScriptsInput()
-        Assert.Equal({"Name,M1,M2,M3", "A,1,0,1", "B,1,1,0", "C,0,,1"}, Go(DataCopy("book.xls"), "Data"))
+    Public Sub GoTurnsTheChosenSheetOfAnXlsIntoTheScriptsInputAndDeliversItsResult()
+        Dim Book As String = DataCopy("book.xls")
+        Assert.Equal({"Options: -t -w3", "Items: 3", "Markers: 1", "M2", "Not told apart: none"}, Go(Book, "Data"))
+        Assert.Equal({"Name,M1,M2,M3", "A,1,0,1", "B,1,1,0", "C,0,,1"}, File.ReadAllLines(Path.ChangeExtension(Book, ".csv")))
     End Sub
 
     <Fact>
-    Public Sub GoTurnsTheChosenSheetOfAnXlsxIntoTheScriptsInput()
-        Assert.Equal({"Item,X", "P,5"}, Go(DataCopy("book.xlsx"), "Second"))
+    Public Sub GoTurnsTheChosenSheetOfAnXlsxIntoTheScriptsInputAndDeliversItsResult()
+        Dim Book As String = DataCopy("book.xlsx")
+        Assert.Equal({"Options: -t -w3", "Items: 1", "Markers: 0", "Not told apart: none"}, Go(Book, "Second"))
+        Assert.Equal({"Item,X", "P,5"}, File.ReadAllLines(Path.ChangeExtension(Book, ".csv")))
     End Sub
 
     <Fact>
     Public Sub GoHandsACsvOnAsItIs()
         Dim Input As String = Path.Combine(NewFolder(), "markers.csv")
-        File.WriteAllLines(Input, {"Name,M1", "A,1", "B,0"})
-        Assert.Equal({"Name,M1", "A,1", "B,0"}, Go(Input, ""))
+        File.WriteAllLines(Input, {"Name,M1,M2", "A,1,0", "B,0,0"})
+        Assert.Equal({"Options: -t -w3", "Items: 2", "Markers: 1", "M1", "Not told apart: none"}, Go(Input, ""))
+    End Sub
+
+    <Fact>
+    Public Sub GoDeliversNoEarlierResultWhenTheScriptWritesNone()
+        Go(DataCopy("book.xls"), "Data")
+        Dim Input As String = Path.Combine(NewFolder(), "empty.csv")
+        File.WriteAllText(Input, "")
+        Assert.Null(Go(Input, "", "CopyError: Failed to copy to the output folder"))
     End Sub
 
     <Fact>
