@@ -5,7 +5,7 @@
 # takes that name and runs the lines of Peal.bat in its own folder as cmd would: the first line
 # (the drive change) means nothing here and is skipped; "cd <folder>" changes folder;
 # "del <file>" deletes that file and goes on when there is none; any other line runs as a
-# command, split at blanks. Mono writes the batch with CRLF line ends.
+# command, split at blanks. A CR at a line's end, as a Windows-made batch has, is dropped.
 cd "$(dirname "$0")" || exit 1
 set -f
 sed -e 1d -e 's/\r$//' Peal.bat | while IFS= read -r line; do
