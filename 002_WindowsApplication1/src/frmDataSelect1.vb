@@ -125,15 +125,15 @@ Partial Public Class frmDataSelect1
     '''==================================================================
     Private Function SelectedFile(ByVal Path As String) As Boolean
         ' A path such as "C:\data\a.csv" splits into "C:", "data" and "a.csv". The first segment
-        ' picks a drive and the rest walk down the tree. Navigation stops at the first segment
-        ' that cannot be found.
+        ' picks a drive, the middle ones walk down the tree and the last selects the file in the
+        ' list. Navigation stops at the first segment that cannot be found.
         Dim str() As String = Split(Path, "\", -1, CompareMethod.Text)
         SelectedFile = False
         If Path <> "" And str.Length > 0 Then
             Dim i As Integer
             SelectedFile = True
             i = 0
-            Do While i < str.Length - 1 And SelectedFile = True
+            Do While i < str.Length And SelectedFile = True
                 If i = 0 Then
                     SelectedFile = DriveSelect(str(i))
                 Else

@@ -41,6 +41,13 @@ Public Class DataDialogTests
         Dialog = Browse(Path.Combine(Sample(), "none"))
         Assert.Equal(0, Dialog.lvFolder.Items.Count)
         Dialog.Close()
+
+        Dim Folder As String = Sample()
+        Dialog = Browse(Folder)
+        Assert.False(CBool(Run(Dialog, "SelectedFile", Folder & "\none.xls")))
+        Assert.True(CBool(Run(Dialog, "SelectedFile", Folder & "\book.xls")))
+        Assert.True(Dialog.lvFolder.Items("book.xls").Selected)
+        Dialog.Close()
     End Sub
 
     <Fact>
