@@ -10,9 +10,6 @@ Public Class frmDataSelect2
 
     Private Sub frmSheetSelect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         sorter = New FileSorter(Me.lvFolder)
-        ' Load runs inside MyBase.ShowDialog, after ShowDialog(FilePath) has already set this
-        ' field.
-        _FilePath = ""
     End Sub
 
     ''' <summary>
@@ -23,6 +20,7 @@ Public Class frmDataSelect2
         ShowDriveNodes()
 
         Me.txtFilePath.Text = FilePath
+        _FilePath = ""
         ' And does not short-circuit, so SelectedFile also runs for an empty path; it then returns
         ' False because nothing is assigned.
         If FilePath <> "" And SelectedFile(FilePath) = True Then
@@ -83,9 +81,9 @@ Public Class frmDataSelect2
             Dim i As Integer = 0
             Dim rslt As Boolean = True
 
-            ' The last segment is never walked: "C:\Data\Out\" splits into "C:", "Data", "Out", ""
-            ' and only the first three are visited.
-            While i < FileNames.Length - 1 And rslt = True
+            ' The last segment is looked up in the list: "C:\Data\Out\" splits into "C:", "Data",
+            ' "Out", "", and the empty last one matches no item.
+            While i < FileNames.Length And rslt = True
                 If i = 0 Then
                     rslt = DriveSelect(FileNames(i))
                 Else
