@@ -176,7 +176,7 @@ Public Class frmMain
 
                     '-----------------------------------
 
-                    Dim sr As StreamWriter
+                    Dim sr As StreamWriter = Nothing
 
                     Dim xls As New ExcelCreator.XlsCreator
                     Try
@@ -231,6 +231,7 @@ Public Class frmMain
                         sr.Close()
 
                     Catch ex As Exception
+                        If Not IsNothing(sr) Then sr.Close()
                         MessageBox.Show("Can not read the file" & vbCrLf & "Check the file", "DataReadError", _
                                         MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
@@ -243,7 +244,7 @@ Public Class frmMain
 
                 Case DataType.Excel7
 
-                    Dim sr As StreamWriter
+                    Dim sr As StreamWriter = Nothing
 
                     Dim xls As New XlsxCreator
 
@@ -284,6 +285,7 @@ Public Class frmMain
                         sr.Close()
 
                     Catch ex As Exception
+                        If Not IsNothing(sr) Then sr.Close()
                         MessageBox.Show("Can not read the file" & vbCrLf & "Check the file", "DataReadError", _
                                         MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
