@@ -42,6 +42,7 @@ Public Class DataDialogTests
         Assert.Equal(0, Dialog.lvFolder.Items.Count)
         Dialog.Close()
 
+        ' The walk that ShowDialog runs on a preset path, here on a shown dialog, whose list is filled.
         Dim Folder As String = Sample()
         Dialog = Browse(Folder)
         Assert.False(CBool(Run(Dialog, "SelectedFile", Folder & "\none.xls")))
