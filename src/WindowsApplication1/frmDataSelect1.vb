@@ -58,7 +58,7 @@ Partial Public Class frmDataSelect1
             ' The "\" is stripped so that a root such as "C:\" shows as "C:", which matches the
             ' first segment that SelectedFile splits from a path, and so that FullPath joins
             ' children as "C:\data".
-            nodeCurrent = New TreeNode(strDisk.Replace("\", ""), 0, 1)
+            nodeCurrent = New TreeNode(strDisk.Replace("\", ""), ItemImage.ClosedFolder, ItemImage.OpenedFolder)
             tvFolders.Nodes.Add(nodeCurrent)
             ' Selecting the C: node raises AfterSelect, which lists that drive's contents when the
             ' dialog opens.
@@ -84,7 +84,7 @@ Partial Public Class frmDataSelect1
             Dim dir As New System.IO.DirectoryInfo(ParentNode.FullPath & "\")
 
             For Each di As System.IO.DirectoryInfo In dir.GetDirectories
-                nodeNew = New TreeNode(di.Name, 0, 1)
+                nodeNew = New TreeNode(di.Name, ItemImage.ClosedFolder, ItemImage.OpenedFolder)
                 ParentNode.Nodes.Add(nodeNew)
             Next
         Catch exp As Exception
@@ -441,8 +441,7 @@ Partial Public Class frmDataSelect1
                     ' list stays empty and the book is not closed.
                     If iRet >= 0 Then
                         For i = 0 To .SheetCount - 1
-                            ' Image 6 is the sheet icon in IconImage.
-                            li = New ListViewItem(.SheetName2(i), 6)
+                            li = New ListViewItem(.SheetName2(i), ItemImage.Sheet)
                             lvSheets.Items.Add(li)
                         Next i
                         .CloseBook(False)
@@ -458,7 +457,7 @@ Partial Public Class frmDataSelect1
                     iRet = .ReadBook(FilePath)
                     If iRet >= 0 Then
                         For i = 0 To .SheetCount - 1
-                            li = New ListViewItem(.SheetName2(i), 6)
+                            li = New ListViewItem(.SheetName2(i), ItemImage.Sheet)
                             lvSheets.Items.Add(li)
                         Next i
                         .CloseBook(False)

@@ -34,7 +34,7 @@ Public Class frmDataSelect2
         For Each drive As String In System.IO.Directory.GetLogicalDrives
             ' "C:\" becomes "C:", so a child's FullPath reads "C:\Data" with the tree's backslash
             ' separator.
-            Dim TreeNode As New TreeNode(drive.Replace("\", ""), 0, 1)
+            Dim TreeNode As New TreeNode(drive.Replace("\", ""), ItemImage.ClosedFolder, ItemImage.OpenedFolder)
             Me.tvFolders.Nodes.Add(TreeNode)
             ' Drive C is the node DriveSelect scans forward from; with no C drive nothing is
             ' selected and DriveSelect returns False.
@@ -52,7 +52,7 @@ Public Class frmDataSelect2
             '-- adds folders only- the files are shown in the ListView.
             Dim DirI As New IO.DirectoryInfo(ParentNode.FullPath & "\")
             For Each D As IO.DirectoryInfo In DirI.GetDirectories()
-                Dim TreeNode As New TreeNode(D.Name, 0, 1)
+                Dim TreeNode As New TreeNode(D.Name, ItemImage.ClosedFolder, ItemImage.OpenedFolder)
                 ParentNode.Nodes.Add(TreeNode)
             Next
         Catch ex As Exception
