@@ -20,7 +20,7 @@ Partial Public Class frmDataSelect1
             Return _Type
         End Get
     End Property
-    Private Sub frmSheetSelect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDataSelect1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         sorter = New FileSorter(lvFolder)
         _FilePath = ""
         _SheetName = ""

@@ -8,7 +8,7 @@ Public Class frmDataSelect2
         End Get
     End Property
 
-    Private Sub frmSheetSelect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDataSelect2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         sorter = New FileSorter(Me.lvFolder)
     End Sub
 
@@ -203,9 +203,9 @@ Public Class frmDataSelect2
     End Sub
 
     Private Sub lvFolder_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvFolder.DoubleClick
-        Dim ItemImage As ItemImage
-        ItemImage = lvFolder.SelectedItems(0).ImageIndex
-        Select Case ItemImage
+        Dim image As ItemImage
+        image = lvFolder.SelectedItems(0).ImageIndex
+        Select Case image
             Case ItemImage.ClosedFolder, ItemImage.OpenedFolder
                 '-- Find the selected subfolder in the selected node and set the selected node to that subfolder.
                 Try
